@@ -1,0 +1,573 @@
+''' <summary>
+''' All run state lives in control text. Label8 holds the phase ("aus", "schreiben...", "lesen...",
+''' "fertig"). Label10 and Label15 count write and read ticks, and Label20 and Label19 sum them over
+''' the passes. Label21 counts the passes left, Label23 holds the test file size, and Label12 is
+''' "Auto." for unattended runs or "Benutzer".
+''' </summary>
+Public Class Form1
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Label5.Text = My.Application.Info.Version.ToString
+        laden()
+    End Sub
+
+    Sub laden()
+        Try
+            If My.Computer.FileSystem.DirectoryExists("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser") Then
+            Else
+                My.Computer.FileSystem.CreateDirectory("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser")
+            End If
+
+            Dim schreibe As System.IO.StreamWriter
+
+            ' Passing False overwrites VN.txt on each start.
+            schreibe = My.Computer.FileSystem.OpenTextFileWriter("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\VN.txt", False)
+            schreibe.WriteLine(My.Application.Info.DirectoryPath)
+            schreibe.WriteLine(My.Application.Info.CompanyName)
+            schreibe.WriteLine(My.Application.Info.CompanyName)
+            schreibe.WriteLine(My.Application.Info.Version)
+            schreibe.WriteLine(Label5.Text)
+            schreibe.Close()
+        Catch ex As Exception
+            MsgBox("Add Erorr" & vbNewLine & "Consult your dealer: support@hersteller.example", MsgBoxStyle.Critical)
+        End Try
+
+        ' A running helper keeps its exe locked, so stale copies are ended before the exe files
+        ' are rewritten. Write errors are ignored, and the existing files stay in use.
+        Call prgbeenden()
+
+        Try
+            Try
+                System.IO.File.WriteAllBytes("USB-GeschwindigkeitMesserK.exe", My.Resources.USB_GeschwindigkeitMesserK)
+            Catch ex As Exception
+            End Try
+            Try
+                System.IO.File.WriteAllBytes("USB-GeschwindigkeitMesserKL.exe", My.Resources.USB_GeschwindigkeitMesserKL)
+            Catch ex As Exception
+            End Try
+
+            Try
+
+                If My.Computer.FileSystem.FileExists("1.txt") Then
+
+                    Dim laenge As Object
+                    Dim info As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo("1.txt")
+                    laenge = info.Length
+                    ' A finished test file is 134,217,728 bytes. One at or below 99,000,000 bytes
+                    ' is taken as an interrupted build and removed, so the next start rebuilds it.
+                    If laenge <= 99000000 Then
+                        Try
+                            My.Computer.FileSystem.DeleteFile("1.txt", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                            MsgBox("Bitte starten Sie das Programm erneut!", MsgBoxStyle.Exclamation)
+                            Me.Close()
+                        Catch ex As Exception
+                        End Try
+                    End If
+                Else
+
+                    My.Computer.FileSystem.WriteAllText("1.txt", "X", False)
+                    Dim laenge As Object = "0"
+                    Dim xx As Object = ""
+                    ' Each pass appends the file to itself, doubling it from 1 byte. 2^26 =
+                    ' 67,108,864 still passes the test, so the loop stops at 2^27 = 134,217,728
+                    ' bytes. The whole file is read into memory on each pass.
+                    While laenge <= 100000000
+                        xx = My.Computer.FileSystem.ReadAllText("1.txt")
+                        My.Computer.FileSystem.WriteAllText("1.txt", xx, True)
+                        Dim info As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo("1.txt")
+                        laenge = info.Length
+                    End While
+
+                    MsgBox("File erstellt!", MsgBoxStyle.Information)
+
+                End If
+
+                Dim infon As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo("1.txt")
+                Label23.Text = infon.Length
+            Catch ex As Exception
+
+            End Try
+
+            ' 2.usbgm in the application folder is the marker that ends a phase in Timer1_Tick. A
+            ' leftover one would end the first write phase at once.
+            If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\2.usbgm") Then
+                My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\2.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+            End If
+
+            If My.Computer.FileSystem.FileExists("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm") Then
+                Me.Enabled = False
+                Dim zeichnen As Object = 0
+                Dim deutsch As Object = ""
+                Dim laufwerk As Object = ""
+                Dim wstring As Object = ""
+                Dim zahl As Object = 0
+                TextBox1.Text = My.Computer.FileSystem.ReadAllText("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm")
+                Label12.Text = "Auto."
+                ' Characters before the first comma form the drive letter, and all later
+                ' characters except commas go to the output folder. Example: "E,D:\out\" gives
+                ' drive "E" and folder "D:\out\". The folder is used as a prefix for
+                ' Ergebnis.usbgm, so it needs a trailing backslash.
+                While zeichnen <> TextBox1.TextLength
+                    deutsch = TextBox1.Text(zeichnen)
+                    If deutsch = "," Then
+                        zahl = 1
+                    Else
+                        If zahl = 0 Then
+                            laufwerk = laufwerk & deutsch
+                        Else
+                            wstring = wstring & deutsch
+                        End If
+
+                    End If
+                    zeichnen = zeichnen + 1
+                End While
+
+                Label13.Text = wstring
+
+                If My.Computer.FileSystem.DirectoryExists(laufwerk & ":\") Then
+                    ComboBox1.Text = laufwerk
+                    ' starten only enables Timer1, and the measurement runs from its ticks. The
+                    ' notice below is still shown, and Timer1 keeps ticking while it is open.
+                    Call starten()
+                Else
+                    Me.Close()
+                End If
+            Else
+                Label12.Text = "Benutzer"
+            End If
+            MsgBox("BITTE SCHLIEßEN SIE ALLE ANDEREN PROGRAMME, " & vbNewLine & "DA DIESE MÖGLICHERWEISE DEN MESSVORGANG BEEINFLUSSEN!", MsgBoxStyle.Exclamation)
+        Catch z As Exception
+            ' Label12 starts as "Auto." from the designer and changes only at the job-file check.
+            ' An error raised before that point therefore closes the form silently.
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(z.Message, MsgBoxStyle.Critical)
+            End If
+        End Try
+    End Sub
+
+    Sub prgbeenden()
+        Try
+
+            Dim Prozess() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses
+
+            Dim i As Integer
+            For i = 0 To Prozess.Length - 1
+
+                ' The name test ignores case. One failing Kill leaves the loop through the Catch
+                ' and skips the remaining processes of this name, which is why each helper name
+                ' has its own Try.
+                If UCase(Prozess(i).ProcessName) = UCase("USB-GeschwindigkeitMesserK") Then
+                    Prozess(i).Kill()
+                End If
+
+            Next
+        Catch
+        End Try
+
+        Try
+
+            Dim Prozess() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses
+
+            Dim i As Integer
+            For i = 0 To Prozess.Length - 1
+
+                If UCase(Prozess(i).ProcessName) = UCase("USB-GeschwindigkeitMesserKL") Then
+                    Prozess(i).Kill()
+                End If
+
+            Next
+        Catch
+        End Try
+    End Sub
+
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        If My.Computer.FileSystem.DirectoryExists(ComboBox1.Text & ":\") Then
+
+        Else
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox("Laufwert " & ComboBox1.Text & " ist nicht vorhanden!", MsgBoxStyle.Exclamation)
+            End If
+
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Call starten()
+    End Sub
+
+    Sub starten()
+
+        Try
+            TrackBar1.Enabled = False
+            ComboBox1.Enabled = False
+            Button1.Enabled = False
+            ' TrackBar1 runs from 0 to 99, giving 1 to 100 passes. Timer1_Tick counts this down.
+            Label21.Text = TrackBar1.Value + 1
+            Dim drv As System.IO.DriveInfo = My.Computer.FileSystem.GetDriveInfo(ComboBox1.Text & ":\")
+            Dim freeSpace As Object = drv.TotalFreeSpace
+            ' This is a late-bound compare of the free bytes with the test file size. If the size
+            ' was never set, Label23 still holds non-numeric text and this throws into the Catch.
+            If freeSpace > Label23.Text Then
+                If My.Computer.FileSystem.DirectoryExists(ComboBox1.Text & ":\") Then
+
+                    ' The totals are reset for each run, and every pass adds into them.
+                    Label20.Text = 0
+                    Label19.Text = 0
+                    Try
+                        My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\2.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    Catch ex As Exception
+                    End Try
+                    Timer1.Enabled = True
+                Else
+                    MsgBox("Laufwert " & ComboBox1.Text & " ist nicht vorhanden!", MsgBoxStyle.Critical)
+
+                End If
+            Else
+                MsgBox("Auf Laufwert " & ComboBox1.Text & " ist nicht genügend Speicherplatz(" & Label23.Text & " Bytes) vorhanden um den Test durchzuführen!", MsgBoxStyle.Exclamation)
+            End If
+
+        Catch z As Exception
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(z.Message, MsgBoxStyle.Critical)
+            End If
+        End Try
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Try
+            ' Limit for one phase: 300000 ticks of the 10 ms counter timers is nominally 50
+            ' minutes.
+            If Label10.Text >= 300000 Then
+                Timer2.Enabled = False
+                Label8.Text = "aus"
+                Timer1.Stop()
+                Label10.Text = 0
+                Label15.Text = 0
+            End If
+            If Label15.Text >= 300000 Then
+                Timer3.Enabled = False
+                Label8.Text = "aus"
+                Timer1.Stop()
+                Label10.Text = 0
+                Label15.Text = 0
+            End If
+
+            If Label8.Text = "aus" Then
+                Try
+                    ' The target file from an earlier pass is removed before the write helper
+                    ' copies it again. A missing file is ignored.
+                    My.Computer.FileSystem.DeleteFile(ComboBox1.Text & ":\1.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                Catch ex As Exception
+                End Try
+
+                ' Holds the comma-terminated target path and is written before Shell, so it exists
+                ' when the helper starts.
+                My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\1.usbgm", ComboBox1.Text & ":\1.usbgm,", False)
+                Form2.Show()
+                ' The counter is zeroed before Timer2 starts, so this pass's write count starts
+                ' from 0.
+                Label10.Text = 0
+                Shell("USB-GeschwindigkeitMesserK.exe", AppWinStyle.MinimizedFocus)
+                Timer2.Enabled = True
+                Label8.Text = "schreiben..."
+            ElseIf Label8.Text = "schreiben..." Then
+
+                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\2.usbgm") Then
+                    Timer2.Stop()
+                    Timer2.Enabled = False
+                    ' The marker is removed before the read helper starts. Otherwise the next
+                    ' branch would see it and end the read phase on its first tick.
+                    My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\2.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\1.usbgm", ComboBox1.Text & ":\1.usbgm,", False)
+                    Label15.Text = 0
+                    Shell("USB-GeschwindigkeitMesserKL.exe", AppWinStyle.MinimizedFocus)
+                    Timer3.Enabled = True
+                    Label8.Text = "lesen..."
+
+                End If
+
+            ElseIf Label8.Text = "lesen..." Then
+
+                If My.Computer.FileSystem.FileExists(My.Application.Info.DirectoryPath & "\2.usbgm") Then
+                    Timer3.Stop()
+                    Timer3.Enabled = False
+                    My.Computer.FileSystem.DeleteFile(ComboBox1.Text & ":\1.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\2.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    ' Both branches add this pass to the totals the same way and differ only in
+                    ' the next phase. Label10 and Label15 are zeroed when the next phase starts,
+                    ' not here.
+                    If Label21.Text = 1 Then
+                        Dim zwei As Long
+                        Dim zwei2 As Long
+                        Dim z1 As Long = Label10.Text
+                        Dim z2 As Long = Label15.Text
+                        zwei = Label20.Text
+                        zwei2 = Label19.Text
+                        zwei = zwei + z1
+                        zwei2 = zwei2 + z2
+
+                        Label20.Text = zwei
+                        Label19.Text = zwei2
+                        Form2.Close()
+                        Label8.Text = "fertig"
+                    Else
+                        Dim zwei As Long
+                        Dim zwei2 As Long
+                        Dim z1 As Long = Label10.Text
+                        Dim z2 As Long = Label15.Text
+                        zwei = Label20.Text
+                        zwei2 = Label19.Text
+                        zwei = zwei + z1
+                        zwei2 = zwei2 + z2
+
+                        Label20.Text = zwei
+                        Label19.Text = zwei2
+                        Label8.Text = "aus"
+                        Label21.Text = Label21.Text - 1
+                    End If
+                End If
+            ElseIf Label8.Text = "fertig" Then
+                Timer1.Enabled = False
+                Label8.Text = "aus"
+
+                Dim mbn As Object = Label23.Text / 1000000
+                ' Write rate from the tick totals. mbn is the size in decimal megabytes; it is
+                ' scaled by the pass count, divided by the ticks, multiplied by mbn again and
+                ' halved. Example: 134,217,728 bytes, 2 passes and 2000 ticks give (134.22 × 2 /
+                ' 2000) × 134.22 / 2 ≈ 9.0.
+                Dim ssdf As Object = ((((mbn * (TrackBar1.Value + 1)) / Label20.Text) * mbn) / 2)
+                ' Minutes for 1 GB, taken as 1000 MB. At a rate of 9.0 this is 1000 / 540 ≈ 1.85.
+                Dim minuten As Object = 1000 / (ssdf * 60)
+                Dim bewertung1 As Object
+                Dim ubewertung As Object = 0
+
+                ' Every If below overwrites the one before, so the last test that matches decides
+                ' the rating. Reordering these changes the result.
+                If ssdf >= 200 Then
+                    ubewertung = "Super Ultra (****)"
+                End If
+                If ssdf >= 180 Then
+                    ubewertung = "Ultra! (***)"
+                End If
+                If ssdf >= 170 Then
+                    ubewertung = "Ultra! (**)"
+                End If
+                If ssdf >= 150 Then
+                    ubewertung = "Ultra! (*)"
+                End If
+                If ssdf >= 140 Then
+                    ubewertung = "Sehr gut!(****)"
+                End If
+                If ssdf >= 125 Then
+                    ubewertung = "Sehr gut!(***)"
+                End If
+                If ssdf <= 125 Then
+                    ubewertung = "Sehr gut!(**)"
+                End If
+                If ssdf <= 115 Then
+                    ubewertung = "Sehr gut!(*)"
+                End If
+                If ssdf <= 100 Then
+                    ubewertung = "Gut!(***)"
+                End If
+                If ssdf <= 50 Then
+                    ubewertung = "Gut!(**)"
+                End If
+                If ssdf <= 40 Then
+                    ubewertung = "Gut!(*)"
+                End If
+                If ssdf <= 30 Then
+                    ubewertung = "Mittelmäßig"
+                End If
+                If ssdf <= 20 Then
+                    ubewertung = "Schlecht!"
+                End If
+                If ssdf <= 10 Then
+                    ubewertung = "Sehr Schlecht! (-)"
+                End If
+                If ssdf <= 5 Then
+                    ubewertung = "Sehr Schlecht! (--)"
+                End If
+                If ssdf <= 3 Then
+                    ubewertung = "Sehr Schlecht! (---)"
+                End If
+
+
+                bewertung1 = ((((mbn * (TrackBar1.Value + 1)) / Label19.Text) * mbn) / 2)
+                Dim bewertung12 As Object = 0
+
+                ' Uses the same overwrite order as the write rating, with its own thresholds, and
+                ' is based on the read totals in Label19.
+                If bewertung1 >= 3000 Then
+                    bewertung12 = "Super Ultra (****)"
+                End If
+                If bewertung1 >= 2500 Then
+                    bewertung12 = "Ultra! (***)"
+                End If
+                If bewertung1 >= 1800 Then
+                    bewertung12 = "Ultra! (**)"
+                End If
+                If bewertung1 >= 1000 Then
+                    bewertung12 = "Ultra! (*)"
+                End If
+                If bewertung1 >= 500 Then
+                    bewertung12 = "Sehr gut!(****)"
+                End If
+                If bewertung1 >= 350 Then
+                    bewertung12 = "Sehr gut!(***)"
+                End If
+                If bewertung1 <= 300 Then
+                    bewertung12 = "Sehr gut!(**)"
+                End If
+                If bewertung1 <= 200 Then
+                    bewertung12 = "Sehr gut!(*)"
+                End If
+                If bewertung1 <= 100 Then
+                    bewertung12 = "Gut!(***)"
+                End If
+                If bewertung1 <= 60 Then
+                    bewertung12 = "Gut!(**)"
+                End If
+                If bewertung1 <= 50 Then
+                    bewertung12 = "Gut!(*)"
+                End If
+                If bewertung1 <= 45 Then
+                    bewertung12 = "Mittelmäßig"
+                End If
+                If bewertung1 <= 10 Then
+                    bewertung12 = "Schlecht!"
+                End If
+                If bewertung1 <= 6 Then
+                    bewertung12 = "Sehr Schlecht! (-)"
+                End If
+                If bewertung1 <= 5 Then
+                    bewertung12 = "Sehr Schlecht! (--)"
+                End If
+                If bewertung1 <= 3 Then
+                    bewertung12 = "Sehr Schlecht! (---)"
+                End If
+                ' This runs after both ratings and replaces the write rating for any write rate of
+                ' 1 or less.
+                If ssdf <= 1 Then
+                    ubewertung = "Sehr sehr Schlecht!" & vbNewLine & "Wir empfehlen sich einen neuen USB Stick zu kaufen oder " & vbNewLine & "einen neuen Computer zu kaufen!"
+                End If
+                ' Restores the pass count that the loop counted down to 1.
+                Label21.Text = TrackBar1.Value + 1
+                Dim datei As Object = "Die Übertragungsrate auf dem Laufwerk " & ComboBox1.Text & " beträgt," & vbNewLine _
+                    & vbNewLine & "Schreibgeschwindigkeit: " & ssdf & " MegaBytes/Sekunde. " & vbNewLine & "Lesegschwindigkeit:         " & bewertung1 & "MegaBytes/Sekunde. " _
+                    & vbNewLine & vbNewLine & "Vergleich zur Schreibgeschwindigkeit: " & vbNewLine & "1 Foto(4MB) = " & (4 / ssdf) * 2 & " Sekunde/n" & vbNewLine & "1 Song(3MB) = " & (3 / ssdf) * 2 & " Sekunde/n" _
+                    & vbNewLine & "1 GB = " & minuten & " Minute/n" & vbNewLine & "1 Blueray(36GB) = " & minuten * 36 & " Minute/n" & vbNewLine & vbNewLine & "Wertung des USBs: " & vbNewLine & "Schreibgeschwindigkeit: " & ubewertung & vbNewLine & "Lesegeschwindigkeit: " & bewertung12 & vbNewLine & vbNewLine & vbNewLine & "Vielen Dank, dass Sie USB-GeschwindigkeitMesser von DordaDex-Produkte nutzen." & vbNewLine & "www.hersteller.example"
+                TextBox1.Text = datei
+                ' Replaces the path written for the helpers with the time of this run.
+                My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\1.usbgm", "Letzte durchführung: " & Now(), False)
+
+                If Label12.Text = "Auto." Then
+                    ' Only the write rate goes to the result file. Deleting the job file makes the
+                    ' next start a normal interactive one.
+                    My.Computer.FileSystem.WriteAllText(Label13.Text & "Ergebnis.usbgm", ssdf, False)
+                    My.Computer.FileSystem.DeleteFile("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    Me.Close()
+                Else
+                    MsgBox(datei, MsgBoxStyle.Information)
+                End If
+                TrackBar1.Enabled = True
+                ComboBox1.Enabled = True
+                Button1.Enabled = True
+            End If
+        Catch EX As Exception
+            Timer1.Enabled = False
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(EX.Message, MsgBoxStyle.Critical)
+                Call fehler()
+            End If
+        End Try
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        Try
+            ' Counts timer ticks, not measured time, so the value is only as exact as the ticks.
+            Label10.Text = Label10.Text + 1
+        Catch ex As Exception
+            Timer2.Enabled = False
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+
+            End If
+            Me.Close()
+        End Try
+    End Sub
+
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
+        Try
+            My.Computer.Clipboard.SetText(TextBox1.Text)
+        Catch ex As Exception
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            End If
+        End Try
+    End Sub
+
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
+        Try
+            ' Writes to the root of the tested drive and overwrites an earlier report.
+            My.Computer.FileSystem.WriteAllText(ComboBox1.Text & ":\USB-Bewertung--USB-GeschwindigkeitMesserVonDordaDex-Produkte.txt", TextBox1.Text, False)
+            MsgBox("gespeichert!", MsgBoxStyle.Information)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+
+        End Try
+    End Sub
+
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        Try
+            Label15.Text = Label15.Text + 1
+        Catch ex As Exception
+            Timer3.Enabled = False
+            If Label12.Text = "Auto." Then
+                Me.Close()
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
+            End If
+            Me.Close()
+        End Try
+    End Sub
+
+    Private Sub TrackBar1_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.Scroll
+        ' Display only; starten reads the value again.
+        Label21.Text = TrackBar1.Value + 1
+    End Sub
+
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
+        Call fehler()
+    End Sub
+    Sub fehler()
+        Try
+            ' The timers stop first, so no Timer1 tick can start a helper again after prgbeenden
+            ' has ended them, even while the box below is open.
+            Timer1.Stop()
+            Timer2.Stop()
+            Timer3.Stop()
+
+            Call prgbeenden()
+            MsgBox("Fehlerunterbrechung!", MsgBoxStyle.Exclamation)
+            Me.Close()
+
+        Catch ex As Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+
+End Class
