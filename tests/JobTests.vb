@@ -2,8 +2,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Laufwerkspruefung_MeldetFehlendesLaufwerk()
-        Using lauf As New Lauf(134217728)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.SelectedItem = "Q"
             Assert.True(lauf.Warten(Function() lauf.Meldungen.Count = 2))
@@ -15,8 +14,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Kopieren_LegtErgebnisInDieZwischenablage()
-        Using lauf As New Lauf(134217728)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.SelectedItem = "E"
             form.TrackBar1.Value = 0
@@ -29,8 +27,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Speichern_SchreibtErgebnisAufDasMedium()
-        Using lauf As New Lauf(134217728)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.SelectedItem = "E"
             form.TextBox1.Text = "Schreibgeschwindigkeit: 9 MegaBytes/Sekunde."
@@ -42,8 +39,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Fehler_BrichtLaufendeMessungAb()
-        Using lauf As New Lauf(134217728)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.SelectedItem = "E"
             form.Button1.PerformClick()

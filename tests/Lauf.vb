@@ -2,17 +2,23 @@
 
 ''' <summary>
 ''' One start of the program as a user makes it: a fresh working folder that holds the program, so
-''' that My.Application.Info points there as it does for the started exe, and a timer that records
-''' and closes every message box, as a user clicking OK would.
+''' that My.Application.Info points there as it does for the started exe, and the folder of drive E;
+''' and a timer that records and closes every message box, as a user clicking OK would.
 ''' </summary>
 Public Class Lauf
     Implements IDisposable
+
+    ''' <summary>The size of a finished test file, which the start keeps.</summary>
+    Public Const Testdatei As Long = 134217728
 
     ' The program writes its markers beside its folder (a path with backslashes is one literal file
     ' name here), so the folder gets a parent of its own that is removed at the end.
     Private ReadOnly basis As String = Path.Combine(Path.GetTempPath(), "usbgm-" & Guid.NewGuid().ToString("N"))
     Public ReadOnly Ordner As String = Path.Combine(basis, "programm")
     Public ReadOnly Meldungen As New List(Of String)
+    ''' <summary>False leaves the boxes open, as no one is there to click in an unattended run.</summary>
+    Public Schliessen As Boolean = True
+    Private ReadOnly gesehen As New List(Of Form)
     Public Form As Form1
     Private ReadOnly alterOrdner As String = Environment.CurrentDirectory
     Private WithEvents schliesser As New Timer With {.Interval = 100}
@@ -25,6 +31,7 @@ Public Class Lauf
         GetType(ApplicationServices.ApplicationBase).GetField("m_AssemblyInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .SetValue(app, New ApplicationServices.AssemblyInfo(Reflection.Assembly.LoadFile(exe)))
         Environment.CurrentDirectory = Ordner
+        Directory.CreateDirectory("E:\")
         If testdateiLaenge > 0 Then
             Using s As New FileStream("1.txt", FileMode.Create)
                 s.SetLength(testdateiLaenge)
@@ -59,9 +66,10 @@ Public Class Lauf
 
     Private Sub schliesser_Tick(sender As Object, e As EventArgs) Handles schliesser.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.GetType().Name = "MessageBoxForm" Then
+            If f.GetType().Name = "MessageBoxForm" AndAlso Not gesehen.Contains(f) Then
+                gesehen.Add(f)
                 Meldungen.Add(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                f.Close()
+                If Schliessen Then f.Close()
             End If
         Next
     End Sub

@@ -1,11 +1,8 @@
 Public Class MessungTests
 
-    Private Const Testdatei As Long = 134217728
-
     <Fact>
     Public Sub Messung_ZweiDurchgaengeMitDenHelfern()
-        Using lauf As New Lauf(Testdatei)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             Dim schreiben As New List(Of Long), lesen As New List(Of Long), vorher As String = ""
             AddHandler form.Label8.TextChanged,
@@ -35,13 +32,14 @@ Public Class MessungTests
 
     <Fact>
     Public Sub Messung_UnbeaufsichtigtMitAuftragsdatei()
-        Using lauf As New Lauf(Testdatei)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim auftrag As String = "C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm"
             File.WriteAllText(auftrag, "E," & lauf.Ordner & "/")
-            Dim form = lauf.Starten()
+            lauf.Schliessen = False
+            USB_GeschwindigkeitMesser.My.MyProject.Application.Run({})
+            Dim form = USB_GeschwindigkeitMesser.My.MyProject.Forms.m_Form1
 
-            Assert.True(lauf.Warten(Function() form.IsDisposed))
+            Assert.True(form.IsDisposed)
             Assert.Equal("Auto.", form.Label12.Text)
             Dim rate As String = Regex.Match(form.TextBox1.Text, "Schreibgeschwindigkeit: (\S+) MegaBytes").Groups(1).Value
             Assert.NotEmpty(rate)
@@ -53,7 +51,7 @@ Public Class MessungTests
 
     <Fact>
     Public Sub Ergebnis_RateUndWertungAusDenSummen()
-        Using lauf As New Lauf(Testdatei)
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.Text = "E"
             form.Label23.Text = "134217728"
@@ -74,8 +72,7 @@ Public Class MessungTests
 
     <Fact>
     Public Sub Starten_ZuWenigSpeicherplatz()
-        Using lauf As New Lauf(Testdatei)
-            Directory.CreateDirectory("E:\")
+        Using lauf As New Lauf(Lauf.Testdatei)
             Dim form = lauf.Starten()
             form.ComboBox1.SelectedItem = "E"
             form.Label23.Text = Long.MaxValue.ToString()
