@@ -202,9 +202,6 @@ Public Class Form1
     Sub starten()
 
         Try
-            TrackBar1.Enabled = False
-            ComboBox1.Enabled = False
-            Button1.Enabled = False
             ' TrackBar1 runs from 0 to 99, giving 1 to 100 passes. Timer1_Tick counts this down.
             Label21.Text = TrackBar1.Value + 1
             Dim drv As System.IO.DriveInfo = My.Computer.FileSystem.GetDriveInfo(ComboBox1.Text & ":\")
@@ -221,6 +218,9 @@ Public Class Form1
                         My.Computer.FileSystem.DeleteFile(My.Application.Info.DirectoryPath & "\2.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                     Catch ex As Exception
                     End Try
+                    TrackBar1.Enabled = False
+                    ComboBox1.Enabled = False
+                    Button1.Enabled = False
                     Timer1.Enabled = True
                 Else
                     MsgBox("Laufwert " & ComboBox1.Text & " ist nicht vorhanden!", MsgBoxStyle.Critical)
@@ -249,6 +249,7 @@ Public Class Form1
                 Timer1.Stop()
                 Label10.Text = 0
                 Label15.Text = 0
+                Exit Sub
             End If
             If Label15.Text >= 300000 Then
                 Timer3.Enabled = False
@@ -256,6 +257,7 @@ Public Class Form1
                 Timer1.Stop()
                 Label10.Text = 0
                 Label15.Text = 0
+                Exit Sub
             End If
 
             If Label8.Text = "aus" Then
@@ -347,24 +349,24 @@ Public Class Form1
                 Dim bewertung1 As Object
                 Dim ubewertung As Object = 0
 
-                ' Every If below overwrites the one before, so the last test that matches decides
-                ' the rating. Reordering these changes the result.
+                ' Each test from 180 down to 125 stops below the threshold before it, and each later
+                ' test overwrites the one before, so the last test that matches decides the rating.
                 If ssdf >= 200 Then
                     ubewertung = "Super Ultra (****)"
                 End If
-                If ssdf >= 180 Then
+                If ssdf >= 180 AndAlso ssdf < 200 Then
                     ubewertung = "Ultra! (***)"
                 End If
-                If ssdf >= 170 Then
+                If ssdf >= 170 AndAlso ssdf < 180 Then
                     ubewertung = "Ultra! (**)"
                 End If
-                If ssdf >= 150 Then
+                If ssdf >= 150 AndAlso ssdf < 170 Then
                     ubewertung = "Ultra! (*)"
                 End If
-                If ssdf >= 140 Then
+                If ssdf >= 140 AndAlso ssdf < 150 Then
                     ubewertung = "Sehr gut!(****)"
                 End If
-                If ssdf >= 125 Then
+                If ssdf >= 125 AndAlso ssdf < 140 Then
                     ubewertung = "Sehr gut!(***)"
                 End If
                 If ssdf <= 125 Then
@@ -407,22 +409,22 @@ Public Class Form1
                 If bewertung1 >= 3000 Then
                     bewertung12 = "Super Ultra (****)"
                 End If
-                If bewertung1 >= 2500 Then
+                If bewertung1 >= 2500 AndAlso bewertung1 < 3000 Then
                     bewertung12 = "Ultra! (***)"
                 End If
-                If bewertung1 >= 1800 Then
+                If bewertung1 >= 1800 AndAlso bewertung1 < 2500 Then
                     bewertung12 = "Ultra! (**)"
                 End If
-                If bewertung1 >= 1000 Then
+                If bewertung1 >= 1000 AndAlso bewertung1 < 1800 Then
                     bewertung12 = "Ultra! (*)"
                 End If
-                If bewertung1 >= 500 Then
+                If bewertung1 >= 500 AndAlso bewertung1 < 1000 Then
                     bewertung12 = "Sehr gut!(****)"
                 End If
-                If bewertung1 >= 350 Then
+                If bewertung1 >= 350 AndAlso bewertung1 < 500 Then
                     bewertung12 = "Sehr gut!(***)"
                 End If
-                If bewertung1 <= 300 Then
+                If bewertung1 <= 350 Then
                     bewertung12 = "Sehr gut!(**)"
                 End If
                 If bewertung1 <= 200 Then

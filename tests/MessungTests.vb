@@ -56,17 +56,24 @@ Public Class MessungTests
             form.ComboBox1.Text = "E"
             form.Label23.Text = "134217728"
             form.TrackBar1.Value = 1
-            form.Label20.Text = "2000"
-            form.Label19.Text = "2000"
-            form.Label8.Text = "fertig"
-            form.Timer1.Enabled = True
+            ' With two passes the rate is 18014.4 / ticks.
+            Dim auswerten = Function(schreiben As String, lesen As String) As String
+                                form.Label20.Text = schreiben
+                                form.Label19.Text = lesen
+                                form.Label8.Text = "fertig"
+                                form.Timer1.Enabled = True
+                                Assert.True(lauf.Warten(Function() form.Label8.Text = "aus"))
+                                Return form.TextBox1.Text
+                            End Function
 
-            Assert.True(lauf.Warten(Function() form.Label8.Text = "aus"))
-            Assert.Matches("Schreibgeschwindigkeit: 9[.,]0071\d* MegaBytes", form.TextBox1.Text)
-            Assert.Matches("1 GB = 1[.,]8503\d* Minute", form.TextBox1.Text)
-            Assert.Contains("Schreibgeschwindigkeit: Sehr Schlecht! (-)" & vbCrLf & "Lesegeschwindigkeit: Schlecht!", form.TextBox1.Text)
+            Dim ergebnis As String = auswerten("2000", "2000")
+            Assert.Matches("Schreibgeschwindigkeit: 9[.,]0071\d* MegaBytes", ergebnis)
+            Assert.Matches("1 GB = 1[.,]8503\d* Minute", ergebnis)
+            Assert.Contains("Schreibgeschwindigkeit: Sehr Schlecht! (-)" & vbCrLf & "Lesegeschwindigkeit: Schlecht!", ergebnis)
             Assert.Equal("2", form.Label21.Text)
             Assert.True(form.Button1.Enabled)
+            Assert.Contains("Schreibgeschwindigkeit: Super Ultra (****)" & vbCrLf & "Lesegeschwindigkeit: Sehr gut!(**)" & vbCrLf, auswerten("90", "56"))
+            Assert.Contains("Schreibgeschwindigkeit: Ultra! (***)" & vbCrLf & "Lesegeschwindigkeit: Super Ultra (****)", auswerten("100", "6"))
         End Using
     End Sub
 
@@ -81,6 +88,7 @@ Public Class MessungTests
             Assert.True(lauf.Warten(Function() lauf.Meldungen.Count = 2))
             Assert.StartsWith("Auf Laufwert E ist nicht genügend Speicherplatz(", lauf.Meldungen(1))
             Assert.False(form.Timer1.Enabled)
+            Assert.True(form.Button1.Enabled And form.ComboBox1.Enabled And form.TrackBar1.Enabled)
         End Using
     End Sub
 End Class
