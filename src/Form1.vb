@@ -305,31 +305,31 @@ Public Class Form1
                     ' the next phase. Label10 and Label15 are zeroed when the next phase starts,
                     ' not here.
                     If Label21.Text = 1 Then
-                        Dim zwei As Long
-                        Dim zwei2 As Long
-                        Dim z1 As Long = Label10.Text
-                        Dim z2 As Long = Label15.Text
-                        zwei = Label20.Text
-                        zwei2 = Label19.Text
-                        zwei = zwei + z1
-                        zwei2 = zwei2 + z2
+                        Dim schreibsumme As Long
+                        Dim lesesumme As Long
+                        Dim schreibticks As Long = Label10.Text
+                        Dim leseticks As Long = Label15.Text
+                        schreibsumme = Label20.Text
+                        lesesumme = Label19.Text
+                        schreibsumme = schreibsumme + schreibticks
+                        lesesumme = lesesumme + leseticks
 
-                        Label20.Text = zwei
-                        Label19.Text = zwei2
+                        Label20.Text = schreibsumme
+                        Label19.Text = lesesumme
                         Form2.Close()
                         Label8.Text = "fertig"
                     Else
-                        Dim zwei As Long
-                        Dim zwei2 As Long
-                        Dim z1 As Long = Label10.Text
-                        Dim z2 As Long = Label15.Text
-                        zwei = Label20.Text
-                        zwei2 = Label19.Text
-                        zwei = zwei + z1
-                        zwei2 = zwei2 + z2
+                        Dim schreibsumme As Long
+                        Dim lesesumme As Long
+                        Dim schreibticks As Long = Label10.Text
+                        Dim leseticks As Long = Label15.Text
+                        schreibsumme = Label20.Text
+                        lesesumme = Label19.Text
+                        schreibsumme = schreibsumme + schreibticks
+                        lesesumme = lesesumme + leseticks
 
-                        Label20.Text = zwei
-                        Label19.Text = zwei2
+                        Label20.Text = schreibsumme
+                        Label19.Text = lesesumme
                         Label8.Text = "aus"
                         Label21.Text = Label21.Text - 1
                     End If
@@ -338,145 +338,145 @@ Public Class Form1
                 Timer1.Enabled = False
                 Label8.Text = "aus"
 
-                Dim mbn As Object = Label23.Text / 1000000
-                ' Write rate from the tick totals. mbn is the size in decimal megabytes; it is
-                ' scaled by the pass count, divided by the ticks, multiplied by mbn again and
-                ' halved. Example: 134,217,728 bytes, 2 passes and 2000 ticks give (134.22 × 2 /
+                Dim megabyte As Object = Label23.Text / 1000000
+                ' Write rate from the tick totals. megabyte is the file size in decimal megabytes;
+                ' it is scaled by the pass count, divided by the ticks, multiplied by megabyte again
+                ' and halved. Example: 134,217,728 bytes, 2 passes and 2000 ticks give (134.22 × 2 /
                 ' 2000) × 134.22 / 2 ≈ 9.0.
-                Dim ssdf As Object = ((((mbn * (TrackBar1.Value + 1)) / Label20.Text) * mbn) / 2)
+                Dim schreibrate As Object = ((((megabyte * (TrackBar1.Value + 1)) / Label20.Text) * megabyte) / 2)
                 ' Minutes for 1 GB, taken as 1000 MB. At a rate of 9.0 this is 1000 / 540 ≈ 1.85.
-                Dim minuten As Object = 1000 / (ssdf * 60)
-                Dim bewertung1 As Object
-                Dim ubewertung As Object = 0
+                Dim minuten As Object = 1000 / (schreibrate * 60)
+                Dim leserate As Object
+                Dim schreibwertung As Object = 0
 
                 ' Each test from 180 down to 125 stops below the threshold before it, and each later
                 ' test overwrites the one before, so the last test that matches decides the rating.
-                If ssdf >= 200 Then
-                    ubewertung = "Super Ultra (****)"
+                If schreibrate >= 200 Then
+                    schreibwertung = "Super Ultra (****)"
                 End If
-                If ssdf >= 180 AndAlso ssdf < 200 Then
-                    ubewertung = "Ultra! (***)"
+                If schreibrate >= 180 AndAlso schreibrate < 200 Then
+                    schreibwertung = "Ultra! (***)"
                 End If
-                If ssdf >= 170 AndAlso ssdf < 180 Then
-                    ubewertung = "Ultra! (**)"
+                If schreibrate >= 170 AndAlso schreibrate < 180 Then
+                    schreibwertung = "Ultra! (**)"
                 End If
-                If ssdf >= 150 AndAlso ssdf < 170 Then
-                    ubewertung = "Ultra! (*)"
+                If schreibrate >= 150 AndAlso schreibrate < 170 Then
+                    schreibwertung = "Ultra! (*)"
                 End If
-                If ssdf >= 140 AndAlso ssdf < 150 Then
-                    ubewertung = "Sehr gut!(****)"
+                If schreibrate >= 140 AndAlso schreibrate < 150 Then
+                    schreibwertung = "Sehr gut!(****)"
                 End If
-                If ssdf >= 125 AndAlso ssdf < 140 Then
-                    ubewertung = "Sehr gut!(***)"
+                If schreibrate >= 125 AndAlso schreibrate < 140 Then
+                    schreibwertung = "Sehr gut!(***)"
                 End If
-                If ssdf <= 125 Then
-                    ubewertung = "Sehr gut!(**)"
+                If schreibrate <= 125 Then
+                    schreibwertung = "Sehr gut!(**)"
                 End If
-                If ssdf <= 115 Then
-                    ubewertung = "Sehr gut!(*)"
+                If schreibrate <= 115 Then
+                    schreibwertung = "Sehr gut!(*)"
                 End If
-                If ssdf <= 100 Then
-                    ubewertung = "Gut!(***)"
+                If schreibrate <= 100 Then
+                    schreibwertung = "Gut!(***)"
                 End If
-                If ssdf <= 50 Then
-                    ubewertung = "Gut!(**)"
+                If schreibrate <= 50 Then
+                    schreibwertung = "Gut!(**)"
                 End If
-                If ssdf <= 40 Then
-                    ubewertung = "Gut!(*)"
+                If schreibrate <= 40 Then
+                    schreibwertung = "Gut!(*)"
                 End If
-                If ssdf <= 30 Then
-                    ubewertung = "Mittelmäßig"
+                If schreibrate <= 30 Then
+                    schreibwertung = "Mittelmäßig"
                 End If
-                If ssdf <= 20 Then
-                    ubewertung = "Schlecht!"
+                If schreibrate <= 20 Then
+                    schreibwertung = "Schlecht!"
                 End If
-                If ssdf <= 10 Then
-                    ubewertung = "Sehr Schlecht! (-)"
+                If schreibrate <= 10 Then
+                    schreibwertung = "Sehr Schlecht! (-)"
                 End If
-                If ssdf <= 5 Then
-                    ubewertung = "Sehr Schlecht! (--)"
+                If schreibrate <= 5 Then
+                    schreibwertung = "Sehr Schlecht! (--)"
                 End If
-                If ssdf <= 3 Then
-                    ubewertung = "Sehr Schlecht! (---)"
+                If schreibrate <= 3 Then
+                    schreibwertung = "Sehr Schlecht! (---)"
                 End If
 
 
-                bewertung1 = ((((mbn * (TrackBar1.Value + 1)) / Label19.Text) * mbn) / 2)
-                Dim bewertung12 As Object = 0
+                leserate = ((((megabyte * (TrackBar1.Value + 1)) / Label19.Text) * megabyte) / 2)
+                Dim lesewertung As Object = 0
 
                 ' Uses the same overwrite order as the write rating, with its own thresholds, and
                 ' is based on the read totals in Label19.
-                If bewertung1 >= 3000 Then
-                    bewertung12 = "Super Ultra (****)"
+                If leserate >= 3000 Then
+                    lesewertung = "Super Ultra (****)"
                 End If
-                If bewertung1 >= 2500 AndAlso bewertung1 < 3000 Then
-                    bewertung12 = "Ultra! (***)"
+                If leserate >= 2500 AndAlso leserate < 3000 Then
+                    lesewertung = "Ultra! (***)"
                 End If
-                If bewertung1 >= 1800 AndAlso bewertung1 < 2500 Then
-                    bewertung12 = "Ultra! (**)"
+                If leserate >= 1800 AndAlso leserate < 2500 Then
+                    lesewertung = "Ultra! (**)"
                 End If
-                If bewertung1 >= 1000 AndAlso bewertung1 < 1800 Then
-                    bewertung12 = "Ultra! (*)"
+                If leserate >= 1000 AndAlso leserate < 1800 Then
+                    lesewertung = "Ultra! (*)"
                 End If
-                If bewertung1 >= 500 AndAlso bewertung1 < 1000 Then
-                    bewertung12 = "Sehr gut!(****)"
+                If leserate >= 500 AndAlso leserate < 1000 Then
+                    lesewertung = "Sehr gut!(****)"
                 End If
-                If bewertung1 >= 350 AndAlso bewertung1 < 500 Then
-                    bewertung12 = "Sehr gut!(***)"
+                If leserate >= 350 AndAlso leserate < 500 Then
+                    lesewertung = "Sehr gut!(***)"
                 End If
-                If bewertung1 <= 350 Then
-                    bewertung12 = "Sehr gut!(**)"
+                If leserate <= 350 Then
+                    lesewertung = "Sehr gut!(**)"
                 End If
-                If bewertung1 <= 200 Then
-                    bewertung12 = "Sehr gut!(*)"
+                If leserate <= 200 Then
+                    lesewertung = "Sehr gut!(*)"
                 End If
-                If bewertung1 <= 100 Then
-                    bewertung12 = "Gut!(***)"
+                If leserate <= 100 Then
+                    lesewertung = "Gut!(***)"
                 End If
-                If bewertung1 <= 60 Then
-                    bewertung12 = "Gut!(**)"
+                If leserate <= 60 Then
+                    lesewertung = "Gut!(**)"
                 End If
-                If bewertung1 <= 50 Then
-                    bewertung12 = "Gut!(*)"
+                If leserate <= 50 Then
+                    lesewertung = "Gut!(*)"
                 End If
-                If bewertung1 <= 45 Then
-                    bewertung12 = "Mittelmäßig"
+                If leserate <= 45 Then
+                    lesewertung = "Mittelmäßig"
                 End If
-                If bewertung1 <= 10 Then
-                    bewertung12 = "Schlecht!"
+                If leserate <= 10 Then
+                    lesewertung = "Schlecht!"
                 End If
-                If bewertung1 <= 6 Then
-                    bewertung12 = "Sehr Schlecht! (-)"
+                If leserate <= 6 Then
+                    lesewertung = "Sehr Schlecht! (-)"
                 End If
-                If bewertung1 <= 5 Then
-                    bewertung12 = "Sehr Schlecht! (--)"
+                If leserate <= 5 Then
+                    lesewertung = "Sehr Schlecht! (--)"
                 End If
-                If bewertung1 <= 3 Then
-                    bewertung12 = "Sehr Schlecht! (---)"
+                If leserate <= 3 Then
+                    lesewertung = "Sehr Schlecht! (---)"
                 End If
                 ' This runs after both ratings and replaces the write rating for any write rate of
                 ' 1 or less.
-                If ssdf <= 1 Then
-                    ubewertung = "Sehr sehr Schlecht!" & vbNewLine & "Wir empfehlen sich einen neuen USB Stick zu kaufen oder " & vbNewLine & "einen neuen Computer zu kaufen!"
+                If schreibrate <= 1 Then
+                    schreibwertung = "Sehr sehr Schlecht!" & vbNewLine & "Wir empfehlen sich einen neuen USB Stick zu kaufen oder " & vbNewLine & "einen neuen Computer zu kaufen!"
                 End If
                 ' Restores the pass count that the loop counted down to 1.
                 Label21.Text = TrackBar1.Value + 1
-                Dim datei As Object = "Die Übertragungsrate auf dem Laufwerk " & ComboBox1.Text & " beträgt," & vbNewLine _
-                    & vbNewLine & "Schreibgeschwindigkeit: " & ssdf & " MegaBytes/Sekunde. " & vbNewLine & "Lesegschwindigkeit:         " & bewertung1 & "MegaBytes/Sekunde. " _
-                    & vbNewLine & vbNewLine & "Vergleich zur Schreibgeschwindigkeit: " & vbNewLine & "1 Foto(4MB) = " & (4 / ssdf) * 2 & " Sekunde/n" & vbNewLine & "1 Song(3MB) = " & (3 / ssdf) * 2 & " Sekunde/n" _
-                    & vbNewLine & "1 GB = " & minuten & " Minute/n" & vbNewLine & "1 Blueray(36GB) = " & minuten * 36 & " Minute/n" & vbNewLine & vbNewLine & "Wertung des USBs: " & vbNewLine & "Schreibgeschwindigkeit: " & ubewertung & vbNewLine & "Lesegeschwindigkeit: " & bewertung12 & vbNewLine & vbNewLine & vbNewLine & "Vielen Dank, dass Sie USB-GeschwindigkeitMesser von DordaDex-Produkte nutzen." & vbNewLine & "www.hersteller.example"
-                TextBox1.Text = datei
+                Dim ergebnis As Object = "Die Übertragungsrate auf dem Laufwerk " & ComboBox1.Text & " beträgt," & vbNewLine _
+                    & vbNewLine & "Schreibgeschwindigkeit: " & schreibrate & " MegaBytes/Sekunde. " & vbNewLine & "Lesegschwindigkeit:         " & leserate & "MegaBytes/Sekunde. " _
+                    & vbNewLine & vbNewLine & "Vergleich zur Schreibgeschwindigkeit: " & vbNewLine & "1 Foto(4MB) = " & (4 / schreibrate) * 2 & " Sekunde/n" & vbNewLine & "1 Song(3MB) = " & (3 / schreibrate) * 2 & " Sekunde/n" _
+                    & vbNewLine & "1 GB = " & minuten & " Minute/n" & vbNewLine & "1 Blueray(36GB) = " & minuten * 36 & " Minute/n" & vbNewLine & vbNewLine & "Wertung des USBs: " & vbNewLine & "Schreibgeschwindigkeit: " & schreibwertung & vbNewLine & "Lesegeschwindigkeit: " & lesewertung & vbNewLine & vbNewLine & vbNewLine & "Vielen Dank, dass Sie USB-GeschwindigkeitMesser von DordaDex-Produkte nutzen." & vbNewLine & "www.hersteller.example"
+                TextBox1.Text = ergebnis
                 ' Replaces the path written for the helpers with the time of this run.
                 My.Computer.FileSystem.WriteAllText(My.Application.Info.DirectoryPath & "\1.usbgm", "Letzte durchführung: " & Now(), False)
 
                 If Label12.Text = "Auto." Then
                     ' Only the write rate goes to the result file. Deleting the job file makes the
                     ' next start a normal interactive one.
-                    My.Computer.FileSystem.WriteAllText(Label13.Text & "Ergebnis.usbgm", ssdf, False)
+                    My.Computer.FileSystem.WriteAllText(Label13.Text & "Ergebnis.usbgm", schreibrate, False)
                     My.Computer.FileSystem.DeleteFile("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm", Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
                     Me.Close()
                 Else
-                    MsgBox(datei, MsgBoxStyle.Information)
+                    MsgBox(ergebnis, MsgBoxStyle.Information)
                 End If
                 TrackBar1.Enabled = True
                 ComboBox1.Enabled = True
