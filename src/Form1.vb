@@ -67,13 +67,13 @@ Public Class Form1
 
                     My.Computer.FileSystem.WriteAllText("1.txt", "X", False)
                     Dim laenge As Object = "0"
-                    Dim xx As Object = ""
+                    Dim inhalt As Object = ""
                     ' Each pass appends the file to itself, doubling it from 1 byte. 2^26 =
                     ' 67,108,864 still passes the test, so the loop stops at 2^27 = 134,217,728
                     ' bytes. The whole file is read into memory on each pass.
                     While laenge <= 100000000
-                        xx = My.Computer.FileSystem.ReadAllText("1.txt")
-                        My.Computer.FileSystem.WriteAllText("1.txt", xx, True)
+                        inhalt = My.Computer.FileSystem.ReadAllText("1.txt")
+                        My.Computer.FileSystem.WriteAllText("1.txt", inhalt, True)
                         Dim info As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo("1.txt")
                         laenge = info.Length
                     End While
@@ -96,33 +96,33 @@ Public Class Form1
 
             If My.Computer.FileSystem.FileExists("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm") Then
                 Me.Enabled = False
-                Dim zeichnen As Object = 0
-                Dim deutsch As Object = ""
+                Dim stelle As Object = 0
+                Dim zeichen As Object = ""
                 Dim laufwerk As Object = ""
-                Dim wstring As Object = ""
-                Dim zahl As Object = 0
+                Dim ordner As Object = ""
+                Dim teil As Object = 0
                 TextBox1.Text = My.Computer.FileSystem.ReadAllText("C:\programme\DordaDex-Produkte\USB-GeschwindigkeitMesser\messung.usbgm")
                 Label12.Text = "Auto."
                 ' Characters before the first comma form the drive letter, and all later
                 ' characters except commas go to the output folder. Example: "E,D:\out\" gives
                 ' drive "E" and folder "D:\out\". The folder is used as a prefix for
                 ' Ergebnis.usbgm, so it needs a trailing backslash.
-                While zeichnen <> TextBox1.TextLength
-                    deutsch = TextBox1.Text(zeichnen)
-                    If deutsch = "," Then
-                        zahl = 1
+                While stelle <> TextBox1.TextLength
+                    zeichen = TextBox1.Text(stelle)
+                    If zeichen = "," Then
+                        teil = 1
                     Else
-                        If zahl = 0 Then
-                            laufwerk = laufwerk & deutsch
+                        If teil = 0 Then
+                            laufwerk = laufwerk & zeichen
                         Else
-                            wstring = wstring & deutsch
+                            ordner = ordner & zeichen
                         End If
 
                     End If
-                    zeichnen = zeichnen + 1
+                    stelle = stelle + 1
                 End While
 
-                Label13.Text = wstring
+                Label13.Text = ordner
 
                 If My.Computer.FileSystem.DirectoryExists(laufwerk & ":\") Then
                     ComboBox1.Text = laufwerk
